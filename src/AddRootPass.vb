@@ -1,0 +1,31 @@
+Imports System.Data.SQLite
+
+Public Class AddRootPass
+    Private Sub AddRootPass_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Icon = Main.ico
+        NewPass.PasswordChar = "*"
+        ConfirmPass.PasswordChar = "*"
+    End Sub
+
+    Private Sub Save_Click(sender As Object, e As EventArgs) Handles Save.Click
+        If NewPass.Text = ConfirmPass.Text And NewPass.Text <> "" And ConfirmPass.Text <> "" Then
+            Dim connection As New SQLiteConnection()
+            connection.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
+            connection.Open()
+            Dim command As SQLiteCommand
+            command = connection.CreateCommand()
+            command.CommandText = "UPDATE security SET root = @root"
+            command.Parameters.AddWithValue("@root", Main.Encrypt(NewPass.Text, Main.passPhrase, Main.saltValue, Main.hashAlgorithm, Main.passwordIterations, Main.initVector, Main.keySize))
+            command.ExecuteNonQuery()
+            command.Dispose()
+            connection.Close()
+            Close()
+        Else
+            MessageBox.Show("You must fill in all fields and fields must match.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+    End Sub
+
+    Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
+        Close()
+    End Sub
+End Class
