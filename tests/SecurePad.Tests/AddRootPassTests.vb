@@ -1,0 +1,26 @@
+Public Class AddRootPassTests
+    Inherits PadTest
+
+    <Fact> Sub SavedRootPassComesBackEncryptedAndDifferingFieldsStoreNothing()
+        Start(Sub(m)
+                  WhenOpen(Of AddRootPass)(Sub(f)
+                                               f.NewPass.Text = "first"
+                                               f.ConfirmPass.Text = "other"
+                                               Answer(DialogResult.OK)
+                                               f.Save.PerformClick()
+                                               f.Cancel.PerformClick()
+                                           End Sub)
+                  m.AddRootPassToolStripMenuItem.PerformClick()
+                  Assert.Equal(1, Messages)
+                  Assert.Equal("", Main.GetRootPass())
+                  WhenOpen(Of AddRootPass)(Sub(f)
+                                               f.NewPass.Text = "s3cret"
+                                               f.ConfirmPass.Text = "s3cret"
+                                               f.Save.PerformClick()
+                                           End Sub)
+                  m.AddRootPassToolStripMenuItem.PerformClick()
+              End Sub)
+        Assert.Equal("s3cret", Main.GetRootPass())
+        Assert.NotEqual("s3cret", Main.CheckRootPass)
+    End Sub
+End Class
