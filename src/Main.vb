@@ -1,4 +1,5 @@
 Imports System.Data.SQLite
+Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Text
 ''' <summary>
@@ -105,6 +106,38 @@ Public Class Main
         command.ExecuteNonQuery()
         command.Dispose()
         connection.Close()
+
+        'Open a file named on the command line, as the .txt association names it: aPath & " '%1'"
+        Dim fileName As String = String.Join(" ", My.Application.CommandLineArgs).Trim("'"c)
+        If fileName <> "" Then OpenFile(fileName)
+    End Sub
+
+    ''' <summary>
+    ''' Shows a document decrypted with the stored key; a file that does not decrypt with it, such
+    ''' as a plain .txt, is shown as it is.
+    ''' </summary>
+    Private Sub OpenFile(ByVal fileName As String)
+        Dim content As String = File.ReadAllText(fileName)
+        Try
+            Pad.Text = Decrypt(content, GetKey(), saltValue, hashAlgorithm, passwordIterations, initVector, keySize)
+        Catch
+            Pad.Text = content
+        End Try
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+        Using dialog As New OpenFileDialog
+            If dialog.ShowDialog(Me) = DialogResult.OK Then OpenFile(dialog.FileName)
+        End Using
+    End Sub
+
+    'Documents are saved encrypted with the stored key
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        Using dialog As New SaveFileDialog
+            If dialog.ShowDialog(Me) = DialogResult.OK Then
+                File.WriteAllText(dialog.FileName, Encrypt(Pad.Text, GetKey(), saltValue, hashAlgorithm, passwordIterations, initVector, keySize))
+            End If
+        End Using
     End Sub
 
     ''' <summary>

@@ -70,6 +70,16 @@ Public Module Program
     End Sub
 
     ''' <summary>
+    ''' Names a file in the next Open or Save dialog and accepts it.
+    ''' </summary>
+    Sub Choose(ByVal fileName As String)
+        WhenOpen(Function(f) f.Text = "Open" OrElse f.Text = "Save As", Sub(f)
+                                                                            f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                                                            f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                                                        End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The rows of a table in pad.db, each as its values joined by "|".
     ''' </summary>
     Function Rows(ByVal table As String) As String()
