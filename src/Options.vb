@@ -150,6 +150,7 @@ Public Class Options
         ElseIf sqlite_datareader.Item(2) = 0 Then
             ESCExit.Checked = False
         End If
+        sqlite_datareader.Close()
         sqliteCmd.Dispose()
         sqliteConn.Close()
     End Sub
