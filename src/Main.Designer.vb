@@ -140,6 +140,7 @@ Partial Class Main
         Me.ClientSize = New System.Drawing.Size(584, 362)
         Me.Controls.Add(Me.Pad)
         Me.Controls.Add(Me.MenuStrip1)
+        Me.KeyPreview = True
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "Main"
         Me.Text = "SecurePad"

@@ -107,9 +107,17 @@ Public Class Main
         command.Dispose()
         connection.Close()
 
+        'Ask for the root pass before the editor can be used, when Options says so
+        If ReadValue("SELECT authenticate FROM conf") = "1" And CheckRootPass <> "" Then LoginForm1.ShowDialog()
+
         'Open a file named on the command line, as the .txt association names it: aPath & " '%1'"
         Dim fileName As String = String.Join(" ", My.Application.CommandLineArgs).Trim("'"c)
         If fileName <> "" Then OpenFile(fileName)
+    End Sub
+
+    'ESC exits when Options says so; the value is read at the key press, so that a change counts at once
+    Private Sub Main_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape AndAlso ReadValue("SELECT esc FROM conf") = "1" Then Close()
     End Sub
 
     ''' <summary>

@@ -13,12 +13,7 @@ Public Class AddRootPassTests
                   m.AddRootPassToolStripMenuItem.PerformClick()
                   Assert.Equal(1, Messages)
                   Assert.Equal("", Main.GetRootPass())
-                  WhenOpen(Of AddRootPass)(Sub(f)
-                                               f.NewPass.Text = "s3cret"
-                                               f.ConfirmPass.Text = "s3cret"
-                                               f.Save.PerformClick()
-                                           End Sub)
-                  m.AddRootPassToolStripMenuItem.PerformClick()
+                  SetRootPass(m, "s3cret")
               End Sub)
         Assert.Equal("s3cret", Main.GetRootPass())
         Assert.NotEqual("s3cret", Main.CheckRootPass)

@@ -14,32 +14,80 @@ Public Module Program
     Public Messages As Integer
 
     ''' <summary>
-    ''' Starts the program on a thread of its own with the given command line, runs the steps, if
-    ''' any, once Main is shown, then closes Main. Returns whether Main was shown.
+    ''' Starts the program with the given command line, runs the steps, if any, once Main is shown,
+    ''' then closes Main. Returns whether Main was shown.
     ''' </summary>
     Function Start(ByVal steps As Action(Of Main), ByVal ParamArray args() As String) As Boolean
+        Return Start(Nothing, steps, args)
+    End Function
+
+    ''' <summary>
+    ''' As Start, with atStart run on the program's thread before it starts, to act on the windows
+    ''' that Main's Load shows.
+    ''' </summary>
+    Function Start(ByVal atStart As Action, ByVal steps As Action(Of Main), ByVal ParamArray args() As String) As Boolean
         Dim failure As Exception = Nothing
         Dim shown As Boolean = False
         Messages = 0
-        Dim thread As New Thread(Sub()
-                                     WhenOpen(Of Main)(Sub(m)
-                                                           shown = True
-                                                           Try
-                                                               If steps IsNot Nothing Then steps(m)
-                                                           Catch ex As Exception
-                                                               failure = ex
-                                                           End Try
-                                                           m.Close()
-                                                       End Sub)
-                                     Global.SecurePad.My.MyProject.Application.Run(args)
-                                 End Sub)
-        thread.IsBackground = True
-        thread.SetApartmentState(ApartmentState.STA)
-        thread.Start()
-        If Not thread.Join(60000) Then Throw New TimeoutException("SecurePad did not close.")
+        OnUiThread(Sub()
+                       If atStart IsNot Nothing Then atStart()
+                       'Main is up once no dialog of its Load stands over it
+                       WhenOpen(Function(f) TypeOf f Is Main AndAlso Application.OpenForms.Cast(Of Form)().Count(Function(o) o.Visible) = 1,
+                                Sub(f)
+                                    shown = True
+                                    Try
+                                        If steps IsNot Nothing Then steps(CType(f, Main))
+                                    Catch ex As Exception
+                                        failure = ex
+                                    End Try
+                                    If Not f.IsDisposed Then f.Close()
+                                End Sub)
+                       Dim app = Global.SecurePad.My.MyProject.Application
+                       app.ApplicationContext.MainForm = Nothing
+                       app.Run(args)
+                       'What a run leaves open or waiting must not reach the next one
+                       For Each timer In Waiting.ToArray()
+                           timer.Dispose()
+                       Next
+                       Waiting.Clear()
+                       For Each form In Application.OpenForms.Cast(Of Form)().ToArray()
+                           form.Dispose()
+                       Next
+                   End Sub)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
         Return shown
     End Function
+
+    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ''' <summary>
+    ''' Runs an action on the one thread that shows every window of the tests: under Mono, a program
+    ''' whose Main is closed from inside a dialog ends only on the first thread that showed a window.
+    ''' </summary>
+    Private Sub OnUiThread(ByVal action As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each item In Work.GetConsumingEnumerable()
+                                          item()
+                                      Next
+                                  End Sub)
+            UiThread.IsBackground = True
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         action()
+                     Finally
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(60000) Then Throw New TimeoutException("SecurePad did not close.")
+    End Sub
+
+    Private ReadOnly Waiting As New List(Of Windows.Forms.Timer)
 
     ''' <summary>
     ''' Acts once on the first shown form of type T, from the message loop that shows it.
@@ -54,9 +102,50 @@ Public Module Program
                                    Dim form As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso accepts(f))
                                    If form Is Nothing Then Return
                                    timer.Dispose()
+                                   Waiting.Remove(timer)
                                    act(form)
                                End Sub
+        Waiting.Add(timer)
         timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the root pass through Add Root Pass.
+    ''' </summary>
+    Sub SetRootPass(ByVal m As Main, ByVal pass As String)
+        WhenOpen(Of AddRootPass)(Sub(f)
+                                     f.NewPass.Text = pass
+                                     f.ConfirmPass.Text = pass
+                                     f.Save.PerformClick()
+                                 End Sub)
+        m.AddRootPassToolStripMenuItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a box in Options, opened from the menu, and closes it.
+    ''' </summary>
+    Sub ClickOption(ByVal m As Main, ByVal box As Func(Of Options, CheckBox))
+        WhenOpen(Of Options)(Sub(f)
+                                 Click(box(f))
+                                 f.Ok.PerformClick()
+                             End Sub)
+        m.OptionsToolStripMenuItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Delivers a window message to a control, as the mouse or the keyboard sends it.
+    ''' </summary>
+    Sub Send(ByVal control As Control, ByVal msg As Integer, ByVal wParam As Integer)
+        Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        wndProc.Invoke(control, New Object() {Message.Create(control.Handle, msg, New IntPtr(wParam), New IntPtr(&H50005))})
+    End Sub
+
+    ''' <summary>
+    ''' A left click: the button goes down and up over the control.
+    ''' </summary>
+    Sub Click(ByVal control As Control)
+        Send(control, &H201, 1)
+        Send(control, &H202, 0)
     End Sub
 
     ''' <summary>
@@ -101,7 +190,7 @@ End Module
 ''' </summary>
 Public MustInherit Class PadTest
     Protected Sub New()
-        Main.sPath = Path.GetDirectoryName(GetType(PadTest).Assembly.Location)
+        Main.sPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
         File.Delete(Main.sPath & "\pad.db")
     End Sub
 End Class
