@@ -12,7 +12,7 @@ Public Class EditRootPass
         If OldPass.Text = Main.GetRootPass() Then
             If NewPass.Text = ConfirmPass.Text And NewPass.Text <> "" And ConfirmPass.Text <> "" Then
                 Dim connection As New SQLiteConnection()
-                connection.ConnectionString = "Data Source=" & Main.sPath & "\vault.db;"
+                connection.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
                 connection.Open()
                 Dim command As SQLiteCommand
                 command = connection.CreateCommand()

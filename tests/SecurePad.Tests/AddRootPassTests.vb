@@ -3,17 +3,10 @@ Public Class AddRootPassTests
 
     <Fact> Sub SavedRootPassComesBackEncryptedAndDifferingFieldsStoreNothing()
         Start(Sub(m)
-                  WhenOpen(Of AddRootPass)(Sub(f)
-                                               f.NewPass.Text = "first"
-                                               f.ConfirmPass.Text = "other"
-                                               Answer(DialogResult.OK)
-                                               f.Save.PerformClick()
-                                               f.Cancel.PerformClick()
-                                           End Sub)
-                  m.AddRootPassToolStripMenuItem.PerformClick()
+                  Save(m.AddRootPassToolStripMenuItem, "NewPass", "first", "ConfirmPass", "other")
                   Assert.Equal(1, Messages)
                   Assert.Equal("", Main.GetRootPass())
-                  SetRootPass(m, "s3cret")
+                  Save(m.AddRootPassToolStripMenuItem, "NewPass", "s3cret", "ConfirmPass", "s3cret")
               End Sub)
         Assert.Equal("s3cret", Main.GetRootPass())
         Assert.NotEqual("s3cret", Main.CheckRootPass)

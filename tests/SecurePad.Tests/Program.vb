@@ -110,15 +110,19 @@ Public Module Program
     End Sub
 
     ''' <summary>
-    ''' Sets the root pass through Add Root Pass.
+    ''' Opens a dialog from its menu item, fills its boxes by name and value, and clicks Save; a
+    ''' message box that Save brings is answered, and the dialog then cancelled.
     ''' </summary>
-    Sub SetRootPass(ByVal m As Main, ByVal pass As String)
-        WhenOpen(Of AddRootPass)(Sub(f)
-                                     f.NewPass.Text = pass
-                                     f.ConfirmPass.Text = pass
-                                     f.Save.PerformClick()
-                                 End Sub)
-        m.AddRootPassToolStripMenuItem.PerformClick()
+    Sub Save(ByVal item As ToolStripMenuItem, ByVal ParamArray boxesAndValues() As String)
+        WhenOpen(Function(f) f.Controls.ContainsKey("Save"), Sub(f)
+                                                                 For i As Integer = 0 To boxesAndValues.Length - 1 Step 2
+                                                                     f.Controls(boxesAndValues(i)).Text = boxesAndValues(i + 1)
+                                                                 Next
+                                                                 Answer(DialogResult.OK)
+                                                                 CType(f.Controls("Save"), Button).PerformClick()
+                                                                 If f.Visible Then CType(f.Controls("Cancel"), Button).PerformClick()
+                                                             End Sub)
+        item.PerformClick()
     End Sub
 
     ''' <summary>

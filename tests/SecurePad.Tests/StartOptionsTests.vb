@@ -3,7 +3,7 @@ Public Class StartOptionsTests
 
     <Fact> Sub LoginGuardsTheEditorWhileAuthenticateIsOn()
         Start(Sub(m)
-                  SetRootPass(m, "open sesame")
+                  Save(m.AddRootPassToolStripMenuItem, "NewPass", "open sesame", "ConfirmPass", "open sesame")
                   ClickOption(m, Function(f) f.Authenticate)
               End Sub)
         Dim asked As Boolean = False
@@ -20,7 +20,7 @@ Public Class StartOptionsTests
     End Sub
 
     <Fact> Sub NoLoginWhileAuthenticateIsOff()
-        Start(Sub(m) SetRootPass(m, "open sesame"))
+        Start(Sub(m) Save(m.AddRootPassToolStripMenuItem, "NewPass", "open sesame", "ConfirmPass", "open sesame"))
         Dim asked As Boolean = False
         Start(Sub() WhenOpen(Of LoginForm1)(Sub(f)
                                                 asked = True
