@@ -3,7 +3,36 @@ Imports System.Data.SQLite
 Public Class EditKey
 
     Private Sub EditKey_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Icon = Main.ico
+        OldPass.PasswordChar = "*"
+        NewPass.PasswordChar = "*"
+        ConfirmPass.PasswordChar = "*"
+    End Sub
 
+    Private Sub Save_Click(sender As Object, e As EventArgs) Handles Save.Click
+        If OldPass.Text = Main.GetKey() Then
+            If NewPass.Text = ConfirmPass.Text And NewPass.Text <> "" And ConfirmPass.Text <> "" Then
+                Dim connection As New SQLiteConnection()
+                connection.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
+                connection.Open()
+                Dim command As SQLiteCommand
+                command = connection.CreateCommand()
+                command.CommandText = "UPDATE security SET key = @key"
+                command.Parameters.AddWithValue("@key", Main.Encrypt(NewPass.Text, Main.passPhrase, Main.saltValue, Main.hashAlgorithm, Main.passwordIterations, Main.initVector, Main.keySize))
+                command.ExecuteNonQuery()
+                command.Dispose()
+                connection.Close()
+                Close()
+            Else
+                MessageBox.Show("You must fill in all fields and fields must match.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        Else
+            MessageBox.Show("You must correctly enter the current key in order to change it.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+    End Sub
+
+    Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
+        Close()
     End Sub
 
 End Class
