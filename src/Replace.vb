@@ -46,10 +46,10 @@ Public Class Replace
             StartChar = Main.Pad.Find(StrToFind.Text, PlaceHolder, Options)
             If StartChar >= 0 Then
                 Clipboard.SetText(StrToReplace.Text)
-                ' This is taken before Paste, while the selection still marks the match. For
-                ' example, a match at 10 makes the next search start at 11.
-                PlaceHolder = Main.Pad.SelectionStart + 1
                 Main.Pad.Paste()
+                ' The next search starts after the pasted text, so that a replacement holding the
+                ' searched text is not found again.
+                PlaceHolder = Main.Pad.SelectionStart
             Else
                 Exit Do
             End If
