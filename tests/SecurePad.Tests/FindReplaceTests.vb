@@ -58,8 +58,9 @@ Public Class FindReplaceTests
                   Assert.Equal("dog, dog; dog.", m.Pad.Text)
                   m.Pad.Text = "Cat cat, cat"
                   f.CaseSense.Checked = True
+                  f.StrToReplace.Text = "bobcat"
                   f.ReplaceAll.PerformClick()
-                  Assert.Equal("Cat dog, dog", m.Pad.Text)
+                  Assert.Equal("Cat bobcat, bobcat", m.Pad.Text)
               End Sub)
     End Sub
 End Class
