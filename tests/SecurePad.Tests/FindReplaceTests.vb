@@ -37,6 +37,12 @@ Public Class FindReplaceTests
                   f.CaseSense.Checked = True
                   f.StrFind.PerformClick()
                   Assert.Equal(11, m.Pad.SelectionStart)
+                  m.Pad.Text = "the Cat. a category, a cat, the cat"
+                  f.CaseSense.Checked = False
+                  f.StrFind.PerformClick()
+                  Assert.Equal(4, m.Pad.SelectionStart)
+                  f.StrFindNext.PerformClick()
+                  Assert.Equal(23, m.Pad.SelectionStart)
               End Sub)
     End Sub
 
