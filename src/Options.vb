@@ -106,7 +106,7 @@ Public Class Options
             Dim backTxtVal As String = CType(RegTxtBase.GetValue("", ""), String)
             RegTxtBase.SetValue("Backup", backTxtVal)
             ' The default value of .txt names the file type whose command is used.
-            RegTxtBase.SetValue("", "SecurePad_File")
+            RegTxtBase.SetValue("", "txtfile")
             RegTxtBase.Close()
             ' Any exception here is swallowed, including one from an absent key. The conf value
             ' and the associations set above stay in place.

@@ -36,16 +36,18 @@ Public Class OptionsTests
         Try
             Dim command As RegistryKey = Registry.ClassesRoot.OpenSubKey("txtfile\shell\open\command")
             Dim txt As RegistryKey = Registry.ClassesRoot.OpenSubKey(".txt")
+            'As the shell opens a .txt: .txt's default names the file type, whose open command runs
+            Dim opener = Function() Registry.ClassesRoot.OpenSubKey(txt.GetValue("") & "\shell\open\command")?.GetValue("")
             Start(Sub(m)
                       ClickOption(m, Function(f) f.AssociateTxt)
                       Assert.Equal({"0|1|0"}, Rows("conf"))
                       Assert.Equal(Main.aPath & " '%1'", command.GetValue(""))
-                      Assert.Equal("SecurePad_File", txt.GetValue(""))
+                      Assert.Equal(Main.aPath & " '%1'", opener())
                       ClickOption(m, Function(f) f.AssociateTxt)
                   End Sub)
             Assert.Equal({"0|0|0"}, Rows("conf"))
             Assert.Equal("notepad.exe %1", command.GetValue(""))
-            Assert.Equal("txtfile", txt.GetValue(""))
+            Assert.Equal("notepad.exe %1", opener())
             Assert.Null(command.GetValue("Backup"))
             Assert.Null(txt.GetValue("Backup"))
         Finally
