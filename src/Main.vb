@@ -108,7 +108,11 @@ Public Class Main
         connection.Close()
 
         'Ask for the root pass before the editor can be used, when Options says so
-        If ReadValue("SELECT authenticate FROM conf") = "1" And CheckRootPass <> "" Then LoginForm1.ShowDialog()
+        If ReadValue("SELECT authenticate FROM conf") = "1" And CheckRootPass <> "" Then
+            LoginForm1.ShowDialog()
+            'However the login was closed, as by its close box, only the root pass lets the editor in
+            If LoginForm1.Pass.Text <> GetRootPass() Then Close()
+        End If
 
         'Open a file named on the command line, as the .txt association names it: aPath & " '%1'"
         Dim fileName As String = String.Join(" ", My.Application.CommandLineArgs).Trim("'"c)

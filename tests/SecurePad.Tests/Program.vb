@@ -31,8 +31,10 @@ Public Module Program
         Messages = 0
         OnUiThread(Sub()
                        If atStart IsNot Nothing Then atStart()
-                       'Main is up once no dialog of its Load stands over it
-                       WhenOpen(Function(f) TypeOf f Is Main AndAlso Application.OpenForms.Cast(Of Form)().Count(Function(o) o.Visible) = 1,
+                       'Main is up once its Load, with any dialog that it shows, is over
+                       Dim up As Boolean = False
+                       AddHandler Global.SecurePad.My.MyProject.Forms.Main.Shown, Sub() up = True
+                       WhenOpen(Function(f) up AndAlso TypeOf f Is Main,
                                 Sub(f)
                                     shown = True
                                     Try
@@ -50,8 +52,15 @@ Public Module Program
                            timer.Dispose()
                        Next
                        Waiting.Clear()
+                       'Nor a quit that it posts to a Main closed in its Load, which no loop of its own takes
+                       Application.DoEvents()
                        For Each form In Application.OpenForms.Cast(Of Form)().ToArray()
                            form.Dispose()
+                       Next
+                       'A closed dialog's default instance, as LoginForm1's, is hidden, not disposed
+                       Dim forms = Global.SecurePad.My.MyProject.Forms
+                       For Each defaultInstance In forms.GetType().GetProperties()
+                           defaultInstance.SetValue(forms, Nothing)
                        Next
                    End Sub)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)

@@ -17,6 +17,7 @@ Public Class StartOptionsTests
                                                         End Sub), Sub(m) Assert.Equal(1, Messages)))
         Assert.True(asked)
         Assert.False(Start(Sub() WhenOpen(Of LoginForm1)(Sub(f) f.Cancel.PerformClick()), Nothing))
+        Assert.False(Start(Sub() WhenOpen(Of LoginForm1)(Sub(f) f.Close()), Nothing))
     End Sub
 
     <Fact> Sub NoLoginWhileAuthenticateIsOff()
