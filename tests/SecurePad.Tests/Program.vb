@@ -32,8 +32,10 @@ Public Module Program
         OnUiThread(Sub()
                        If atStart IsNot Nothing Then atStart()
                        'Main is up once its Load, with any dialog that it shows, is over
+                       Dim app = Global.SecurePad.My.MyProject.Application
                        Dim up As Boolean = False
-                       AddHandler Global.SecurePad.My.MyProject.Forms.Main.Shown, Sub() up = True
+                       Dim watch As ApplicationServices.StartupEventHandler = Sub() AddHandler Global.SecurePad.My.MyProject.Forms.Main.Shown, Sub() up = True
+                       AddHandler app.Startup, watch
                        WhenOpen(Function(f) up AndAlso TypeOf f Is Main,
                                 Sub(f)
                                     shown = True
@@ -44,9 +46,9 @@ Public Module Program
                                     End Try
                                     If Not f.IsDisposed Then f.Close()
                                 End Sub)
-                       Dim app = Global.SecurePad.My.MyProject.Application
                        app.ApplicationContext.MainForm = Nothing
                        app.Run(args)
+                       RemoveHandler app.Startup, watch
                        'What a run leaves open or waiting must not reach the next one
                        For Each timer In Waiting.ToArray()
                            timer.Dispose()
