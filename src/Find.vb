@@ -26,8 +26,9 @@ Public Class Find
     End Sub
 
     Private Sub StrFindNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StrFindNext.Click
-        ' Start one past the current selection so the already selected match is not found again.
-        PlaceHolder = Main.Pad.SelectionStart + 1
+        ' Start one past the current selection so the already selected match is not found again,
+        ' but not past the end of the text.
+        PlaceHolder = Math.Min(Main.Pad.SelectionStart + 1, Main.Pad.TextLength)
         StrFind_Click(sender, e)
     End Sub
 End Class

@@ -114,7 +114,7 @@ Public Class Main
             If LoginForm1.Pass.Text <> GetRootPass() Then Close()
         End If
 
-        'Open a file named on the command line, as the .txt association names it: aPath & " '%1'"
+        'Open a file named on the command line, as the .txt association names it: "aPath" "%1", or aPath '%1' as it once did
         Dim fileName As String = String.Join(" ", My.Application.CommandLineArgs).Trim("'"c)
         If fileName <> "" Then OpenFile(fileName)
     End Sub

@@ -12,15 +12,15 @@ Public Class Options
         If rPass = "" Then
             Authenticate.Enabled = False
         End If
-        ' Setting Checked from code does not raise MouseClick, so loading the stored values never
+        ' Setting Checked from code does not raise Click, so loading the stored values never
         ' writes them back.
         CheckConf()
     End Sub
     ''' <summary>
-    ''' MouseClick fires after the click has toggled Checked, so Checked already holds the new
-    ''' value. Toggling with the keyboard raises Click but not MouseClick.
+    ''' Click fires after a click or the Space key has toggled Checked, so Checked already holds
+    ''' the new value.
     ''' </summary>
-    Private Sub ESCExit_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ESCExit.MouseClick
+    Private Sub ESCExit_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ESCExit.Click
         If ESCExit.Checked = False Then
             ESCExit.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
@@ -42,7 +42,7 @@ Public Class Options
             sqliteConn.Close()
         End If
     End Sub
-    Private Sub Authenticate_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Authenticate.MouseClick
+    Private Sub Authenticate_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Authenticate.Click
         If Authenticate.Checked = False Then
             Authenticate.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
@@ -63,7 +63,7 @@ Public Class Options
             sqliteConn.Close()
         End If
     End Sub
-    Private Sub AssociateTxt_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AssociateTxt.MouseClick
+    Private Sub AssociateTxt_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AssociateTxt.Click
         If AssociateTxt.Checked = False Then
             AssociateTxt.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
@@ -79,12 +79,12 @@ Public Class Options
             Dim RegCmdBase As RegistryKey = Registry.ClassesRoot.OpenSubKey("txtfile\shell\open\command", True)
             Dim backupVal As String = CType(RegCmdBase.GetValue("Backup", ""), String)
             RegCmdBase.SetValue("", backupVal)
-            RegCmdBase.DeleteValue("Backup")
+            RegCmdBase.DeleteValue("Backup", False)
             RegCmdBase.Close()
             Dim RegTxtBase As RegistryKey = Registry.ClassesRoot.OpenSubKey(".txt", True)
             Dim backTxtVal As String = CType(RegTxtBase.GetValue("Backup", ""), String)
             RegTxtBase.SetValue("", backTxtVal)
-            RegTxtBase.DeleteValue("Backup")
+            RegTxtBase.DeleteValue("Backup", False)
             RegTxtBase.Close()
         ElseIf AssociateTxt.Checked = True Then
             AssociateTxt.Checked = True
@@ -96,11 +96,12 @@ Public Class Options
             sqliteCmd.ExecuteNonQuery() : sqliteCmd.Dispose()
             sqliteConn.Close()
             ' The current command is copied to "Backup" before it is overwritten, so unchecking
-            ' can put it back. Explorer replaces %1 with the path of the file being opened.
+            ' can put it back. Explorer replaces %1 with the path of the file being opened; double
+            ' quotes keep each path whole, spaces and all.
             Dim RegCmdBase As RegistryKey = Registry.ClassesRoot.OpenSubKey("txtfile\shell\open\command", True)
             Dim backupVal As String = CType(RegCmdBase.GetValue("", ""), String)
             RegCmdBase.SetValue("Backup", backupVal)
-            RegCmdBase.SetValue("", Main.aPath & " '%1'")
+            RegCmdBase.SetValue("", """" & Main.aPath & """ ""%1""")
             RegCmdBase.Close()
             Dim RegTxtBase As RegistryKey = Registry.ClassesRoot.OpenSubKey(".txt", True)
             Dim backTxtVal As String = CType(RegTxtBase.GetValue("", ""), String)

@@ -18,12 +18,12 @@ Public Class Replace
         If Exclude.Checked Then
             Options = Options Or RichTextBoxFinds.WholeWord
         End If
-        ' Find selects the match. Paste then overwrites that selection with the clipboard,
-        ' replacing whatever the user had copied.
+        ' Find selects the match, and the replacement takes its place. The next search starts
+        ' after it, so that a replacement holding the searched text is not found again.
         Dim StartChar As Integer = Main.Pad.Find(StrToFind.Text, PlaceHolder, Options)
         If StartChar <> -1 Then
-            Clipboard.SetText(StrToReplace.Text)
-            Main.Pad.Paste()
+            Main.Pad.SelectedText = StrToReplace.Text
+            PlaceHolder = Main.Pad.SelectionStart
         Else
             ' Yes restarts the next search at 0. No leaves PlaceHolder unchanged.
             Dim Result As DialogResult = MessageBox.Show("No More Occurances in Document, Start from beginning?", "Error", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -45,9 +45,8 @@ Public Class Replace
         Do
             StartChar = Main.Pad.Find(StrToFind.Text, PlaceHolder, Options)
             If StartChar >= 0 Then
-                Clipboard.SetText(StrToReplace.Text)
-                Main.Pad.Paste()
-                ' The next search starts after the pasted text, so that a replacement holding the
+                Main.Pad.SelectedText = StrToReplace.Text
+                ' The next search starts after the replacement, so that a replacement holding the
                 ' searched text is not found again.
                 PlaceHolder = Main.Pad.SelectionStart
             Else

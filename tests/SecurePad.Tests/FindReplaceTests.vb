@@ -67,6 +67,19 @@ Public Class FindReplaceTests
                   f.StrToReplace.Text = "bobcat"
                   f.ReplaceAll.PerformClick()
                   Assert.Equal("Cat bobcat, bobcat", m.Pad.Text)
+                  'Replace First goes on past a replacement that holds the searched text; an empty one deletes
+                  Answer(DialogResult.Yes)
+                  f.ReplaceFirst.PerformClick()
+                  m.Pad.Text = "cat cat cat"
+                  f.StrToReplace.Text = ""
+                  f.ReplaceFirst.PerformClick()
+                  f.StrToReplace.Text = "bobcat"
+                  f.ReplaceFirst.PerformClick()
+                  f.ReplaceFirst.PerformClick()
+                  Assert.Equal(" bobcat bobcat", m.Pad.Text)
+                  f.StrToReplace.Text = ""
+                  f.ReplaceAll.PerformClick()
+                  Assert.Equal(" bob bob", m.Pad.Text)
               End Sub)
     End Sub
 End Class
