@@ -20,7 +20,7 @@ Public Class Options
     ''' Click fires after a click or the Space key has toggled Checked, so Checked already holds
     ''' the new value.
     ''' </summary>
-    Private Sub ESCExit_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ESCExit.Click
+    Private Sub ESCExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ESCExit.Click
         If ESCExit.Checked = False Then
             ESCExit.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
@@ -42,7 +42,7 @@ Public Class Options
             sqliteConn.Close()
         End If
     End Sub
-    Private Sub Authenticate_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Authenticate.Click
+    Private Sub Authenticate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Authenticate.Click
         If Authenticate.Checked = False Then
             Authenticate.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
@@ -63,7 +63,7 @@ Public Class Options
             sqliteConn.Close()
         End If
     End Sub
-    Private Sub AssociateTxt_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AssociateTxt.Click
+    Private Sub AssociateTxt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AssociateTxt.Click
         If AssociateTxt.Checked = False Then
             AssociateTxt.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
