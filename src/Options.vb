@@ -8,8 +8,7 @@ Public Class Options
     Private Sub Options_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The Authenticate option is disabled when the root pass comes back empty, because that
         ' option requires a root pass to be set.
-        Dim rPass As String = CType(Main.CheckRootPass, String)
-        If rPass = "" Then
+        If Main.CheckRootPass = "" Then
             Authenticate.Enabled = False
         End If
         ' Setting Checked from code does not raise Click, so loading the stored values never
@@ -22,7 +21,6 @@ Public Class Options
     ''' </summary>
     Private Sub ESCExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ESCExit.Click
         If ESCExit.Checked = False Then
-            ESCExit.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
             sqliteConn.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
             sqliteConn.Open()
@@ -32,7 +30,6 @@ Public Class Options
             sqliteCmd.ExecuteNonQuery() : sqliteCmd.Dispose()
             sqliteConn.Close()
         ElseIf ESCExit.Checked = True Then
-            ESCExit.Checked = True
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
             sqliteConn.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
             sqliteConn.Open()
@@ -44,7 +41,6 @@ Public Class Options
     End Sub
     Private Sub Authenticate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Authenticate.Click
         If Authenticate.Checked = False Then
-            Authenticate.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
             sqliteConn.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
             sqliteConn.Open()
@@ -53,7 +49,6 @@ Public Class Options
             sqliteCmd.ExecuteNonQuery() : sqliteCmd.Dispose()
             sqliteConn.Close()
         ElseIf Authenticate.Checked = True Then
-            Authenticate.Checked = True
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
             sqliteConn.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
             sqliteConn.Open()
@@ -65,7 +60,6 @@ Public Class Options
     End Sub
     Private Sub AssociateTxt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AssociateTxt.Click
         If AssociateTxt.Checked = False Then
-            AssociateTxt.Checked = False
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
             sqliteConn.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
             sqliteConn.Open()
@@ -87,7 +81,6 @@ Public Class Options
             RegTxtBase.DeleteValue("Backup", False)
             RegTxtBase.Close()
         ElseIf AssociateTxt.Checked = True Then
-            AssociateTxt.Checked = True
             Dim sqliteConn As New SQLiteConnection : Dim sqliteCmd As SQLiteCommand
             sqliteConn.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
             sqliteConn.Open()
