@@ -14,8 +14,8 @@ Public Class Find
         If CaseSense.Checked Then Options = Options Or RichTextBoxFinds.MatchCase
         If Exclude.Checked Then Options = Options Or RichTextBoxFinds.WholeWord
 
-        Dim St As Integer = Main.Pad.Find(StrToFind.Text, PlaceHolder, Options)
-        If St <> -1 Then
+        Dim StartChar As Integer = Main.Pad.Find(StrToFind.Text, PlaceHolder, Options)
+        If StartChar <> -1 Then
             Main.Focus()
         Else
             Dim ans As DialogResult
