@@ -22,22 +22,22 @@ Partial Class EditKey
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.OldPass = New System.Windows.Forms.TextBox()
+        Me.OldKey = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Cancel = New System.Windows.Forms.Button()
         Me.Save = New System.Windows.Forms.Button()
-        Me.ConfirmPass = New System.Windows.Forms.TextBox()
+        Me.ConfirmKey = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.NewPass = New System.Windows.Forms.TextBox()
+        Me.NewKey = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
-        'OldPass
+        'OldKey
         '
-        Me.OldPass.Location = New System.Drawing.Point(16, 30)
-        Me.OldPass.Name = "OldPass"
-        Me.OldPass.Size = New System.Drawing.Size(155, 20)
-        Me.OldPass.TabIndex = 21
+        Me.OldKey.Location = New System.Drawing.Point(16, 30)
+        Me.OldKey.Name = "OldKey"
+        Me.OldKey.Size = New System.Drawing.Size(155, 20)
+        Me.OldKey.TabIndex = 21
         '
         'Label3
         '
@@ -66,12 +66,12 @@ Partial Class EditKey
         Me.Save.Text = "Save"
         Me.Save.UseVisualStyleBackColor = True
         '
-        'ConfirmPass
+        'ConfirmKey
         '
-        Me.ConfirmPass.Location = New System.Drawing.Point(16, 116)
-        Me.ConfirmPass.Name = "ConfirmPass"
-        Me.ConfirmPass.Size = New System.Drawing.Size(155, 20)
-        Me.ConfirmPass.TabIndex = 17
+        Me.ConfirmKey.Location = New System.Drawing.Point(16, 116)
+        Me.ConfirmKey.Name = "ConfirmKey"
+        Me.ConfirmKey.Size = New System.Drawing.Size(155, 20)
+        Me.ConfirmKey.TabIndex = 17
         '
         'Label2
         '
@@ -82,12 +82,12 @@ Partial Class EditKey
         Me.Label2.TabIndex = 16
         Me.Label2.Text = "Confirm Password"
         '
-        'NewPass
+        'NewKey
         '
-        Me.NewPass.Location = New System.Drawing.Point(16, 72)
-        Me.NewPass.Name = "NewPass"
-        Me.NewPass.Size = New System.Drawing.Size(155, 20)
-        Me.NewPass.TabIndex = 15
+        Me.NewKey.Location = New System.Drawing.Point(16, 72)
+        Me.NewKey.Name = "NewKey"
+        Me.NewKey.Size = New System.Drawing.Size(155, 20)
+        Me.NewKey.TabIndex = 15
         '
         'Label1
         '
@@ -103,13 +103,13 @@ Partial Class EditKey
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(193, 205)
-        Me.Controls.Add(Me.OldPass)
+        Me.Controls.Add(Me.OldKey)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Cancel)
         Me.Controls.Add(Me.Save)
-        Me.Controls.Add(Me.ConfirmPass)
+        Me.Controls.Add(Me.ConfirmKey)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.NewPass)
+        Me.Controls.Add(Me.NewKey)
         Me.Controls.Add(Me.Label1)
         Me.Name = "EditKey"
         Me.Text = "Edit Key"
@@ -117,12 +117,12 @@ Partial Class EditKey
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents OldPass As System.Windows.Forms.TextBox
+    Friend WithEvents OldKey As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Cancel As System.Windows.Forms.Button
     Friend WithEvents Save As System.Windows.Forms.Button
-    Friend WithEvents ConfirmPass As System.Windows.Forms.TextBox
+    Friend WithEvents ConfirmKey As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents NewPass As System.Windows.Forms.TextBox
+    Friend WithEvents NewKey As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
 End Class

@@ -4,21 +4,21 @@ Public Class EditKey
 
     Private Sub EditKey_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Icon = Main.ico
-        OldPass.PasswordChar = "*"
-        NewPass.PasswordChar = "*"
-        ConfirmPass.PasswordChar = "*"
+        OldKey.PasswordChar = "*"
+        NewKey.PasswordChar = "*"
+        ConfirmKey.PasswordChar = "*"
     End Sub
 
     Private Sub Save_Click(sender As Object, e As EventArgs) Handles Save.Click
-        If OldPass.Text = Main.GetKey() Then
-            If NewPass.Text = ConfirmPass.Text And NewPass.Text <> "" And ConfirmPass.Text <> "" Then
+        If OldKey.Text = Main.GetKey() Then
+            If NewKey.Text = ConfirmKey.Text And NewKey.Text <> "" And ConfirmKey.Text <> "" Then
                 Dim connection As New SQLiteConnection()
                 connection.ConnectionString = "Data Source=" & Main.sPath & "\pad.db;"
                 connection.Open()
                 Dim command As SQLiteCommand
                 command = connection.CreateCommand()
                 command.CommandText = "UPDATE security SET key = @key"
-                command.Parameters.AddWithValue("@key", Main.Encrypt(NewPass.Text, Main.passPhrase, Main.saltValue, Main.hashAlgorithm, Main.passwordIterations, Main.initVector, Main.keySize))
+                command.Parameters.AddWithValue("@key", Main.Encrypt(NewKey.Text, Main.passPhrase, Main.saltValue, Main.hashAlgorithm, Main.passwordIterations, Main.initVector, Main.keySize))
                 command.ExecuteNonQuery()
                 command.Dispose()
                 connection.Close()
